@@ -407,7 +407,7 @@ Public Class FormMain
         Application.DoEvents()
 
         ' The archive is saved at the root of the chosen drive and deleted after extraction; drive
-        ' names from DriveInfo already end in "\".
+        ' names from makeDrive end in the directory separator.
         Dim fName As String = dir & "download_data.zip"
         Dim fPath As String = dir
 
@@ -542,9 +542,11 @@ Public Class FormMain
         ' for example, if both D:\ and E:\ have sys, E:\ is selected.
         Dim drives As DriveInfo() = DriveInfo.GetDrives()
         For Each d As DriveInfo In drives
-            obj.Items.Add(d.Name)
-            Dim i As Integer = obj.Items.IndexOf(d.Name)
-            If (Directory.Exists(d.Name & "sys")) Then
+            ' Each name ends in the separator ("E:\", "/", "/mnt/card/"), as the card paths need.
+            Dim name As String = d.Name.TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
+            obj.Items.Add(name)
+            Dim i As Integer = obj.Items.IndexOf(name)
+            If (Directory.Exists(name & "sys")) Then
                 obj.SelectedIndex = i
             End If
         Next
