@@ -35,19 +35,18 @@ Public Class JobTests
         Next
     End Sub
 
-    Private Function Open() As FormMain
+    Private Sub Open()
         ' Made here, on the test's own thread, as the dialogs are.
         closer = New Timer With {.Interval = 50}
         closer.Start()
         form = New FormMain
         form.Show()
-        Return form
-    End Function
-
-    ''' <summary>Raises a protected event method such as OnLeave, as a user's action does.</summary>
-    Private Sub Raise(target As Object, method As String, e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
     End Sub
+
+    ''' <summary>Calls a private or protected method, such as OnLeave, which raises the event as a user's action does.</summary>
+    Private Function Raise(target As Object, method As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, args)
+    End Function
 
     ''' <summary>Selects the tab, as only the shown tab's button can be clicked, then its product, and clicks its download button.</summary>
     Private Function Download(tab As Integer, product As String, Optional serial As String = "") As List(Of String)
@@ -151,7 +150,7 @@ Public Class JobTests
         End Using
         File.Delete("/mnt/outside.dat")
         Open()
-        Dim downloadZip = Sub(url As String) GetType(FormMain).GetMethod("downloadZip", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {url, form.TabPage1, Card})
+        Dim downloadZip = Sub(url As String) Raise(form, "downloadZip", url, form.TabPage1, Card)
         downloadZip(New Uri(zip).AbsoluteUri)
         Assert.True(File.Exists(Card & "GPS/in.dat"))
         Assert.False(File.Exists("/mnt/outside.dat"))
@@ -168,7 +167,7 @@ Public Class JobTests
         form.TextBoxSerial1.Text = "1000002"
         Raise(form.TextBoxSerial1, "OnLeave", EventArgs.Empty)
         Assert.Equal({"Product:TN-P50", "Serial:1000002"}, File.ReadAllLines("settings.txt"))
-        form.Dispose()
+        Dispose()
         Open()
         Assert.Equal("TN-P50", form.settings("Product"))
         Assert.Equal("1000002", form.TextBoxSerial1.Text)
@@ -219,7 +218,7 @@ Public Class JobTests
     Sub NewsLinksOpenInTheBrowserAndTheBlankPageLoads()
         Open()
         ' Mono's WebBrowser keeps no DocumentText, so the HTML that init gives the panes is made again here.
-        Dim news = GetType(FormMain).GetMethod("makeNews", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {New Common().getCsv("https://updates.example/1click/v2/news_v2.csv")})
+        Dim news = Raise(form, "makeNews", New Common().getCsv("https://updates.example/1click/v2/news_v2.csv"))
         Assert.Contains("<span>2026/12/20</span>　<a href='" & NewsLink & "'>GPSデータを更新しました。</a><br>", news)
         Assert.Contains("<span>2026/12/01</span>　公開取締データを更新しました。<br>", news)
         For Each pane In {form.WebBrowserNews1, form.WebBrowserNews2, form.WebBrowserNews3}
