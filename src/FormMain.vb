@@ -105,6 +105,7 @@ Public Class FormMain
         ' The reply body is a bare status code that the Select Case below compares as a string.
         Dim res = req.GetResponse().GetResponseStream()
         Dim result As String = New StreamReader(res).ReadToEnd()
+        res.Close()
 
 
         Dim message = ""
@@ -181,6 +182,7 @@ Public Class FormMain
 
         Dim res = req.GetResponse().GetResponseStream()
         Dim result As String = New StreamReader(res).ReadToEnd()
+        res.Close()
     End Sub
 
     ''' <summary>
@@ -309,72 +311,82 @@ Public Class FormMain
 
         Application.DoEvents()
 
-        ' Each row holds a relative directory with forward slashes in column 0 and a file name in
-        ' column 1. For example, with drive "E:\", row ("sys/", "a.bin") is fetched from url &
-        ' "/sys/a.bin" and saved to E:\sys\a.bin.
-        Dim dac(,) As String = appCommon.getCsv(url)
-        Dim client As New System.Net.WebClient
-        Dim URLS As String
-        Dim fName As String = ComboBoxDrive3.SelectedItem & "\"
+        Try
+            ' Each row holds a relative directory with forward slashes in column 0 and a file name in
+            ' column 1. For example, with drive "E:\", row ("sys/", "a.bin") is fetched from url &
+            ' "/sys/a.bin" and saved to E:\sys\a.bin.
+            Dim dac(,) As String = appCommon.getCsv(url)
+            Dim client As New System.Net.WebClient
+            Dim URLS As String
+            Dim fName As String = ComboBoxDrive3.SelectedItem & "\"
 
-        For i As Integer = 0 To dac.GetLength(0) - 1
-            URLS = url & "/" & dac(i, 0) & dac(i, 1)
-            fName = ComboBoxDrive3.SelectedItem & dac(i, 0).Replace("/", "\") & dac(i, 1)
-            ' Rows whose path resolves outside the chosen drive root, for example through "..",
-            ' are skipped.
-            If Not isInsideFolder(ComboBoxDrive3.SelectedItem, fName) Then Continue For
-            Dim dirPath As String = Path.GetDirectoryName(fName)
-            If Not Directory.Exists(dirPath) Then
-                Directory.CreateDirectory(dirPath)
-            End If
-            ' A row whose path ends in "\" (an empty file-name column) only creates its directory.
-            If Not (Mid(fName, Len(fName), 1) = "\") Then client.DownloadFile(URLS, fName)
-        Next
+            For i As Integer = 0 To dac.GetLength(0) - 1
+                URLS = url & "/" & dac(i, 0) & dac(i, 1)
+                fName = ComboBoxDrive3.SelectedItem & dac(i, 0).Replace("/", "\") & dac(i, 1)
+                ' Rows whose path resolves outside the chosen drive root, for example through "..",
+                ' are skipped.
+                If Not isInsideFolder(ComboBoxDrive3.SelectedItem, fName) Then Continue For
+                Dim dirPath As String = Path.GetDirectoryName(fName)
+                If Not Directory.Exists(dirPath) Then
+                    Directory.CreateDirectory(dirPath)
+                End If
+                ' A row whose path ends in "\" (an empty file-name column) only creates its directory.
+                If Not (Mid(fName, Len(fName), 1) = "\") Then client.DownloadFile(URLS, fName)
+            Next
 
-        '分割ファイルの連結
-        Dim htResult As New Hashtable
-        For htResult_i As Integer = 0 To dac.GetLength(0) - 1
-            fName = ComboBoxDrive3.SelectedItem & dac(htResult_i, 0).Replace("/", "\") & dac(htResult_i, 1)
-            If Not isInsideFolder(ComboBoxDrive3.SelectedItem, fName) Then Continue For
-            ' Split parts end in ".tmp" plus three digits. For "E:\sys\map.dat.tmp000", the four
-            ' characters starting six from the end are ".tmp", key becomes "E:\sys\map.dat.tmp"
-            ' and val becomes "E:\sys\map.dat".
-            If Mid(fName, Len(fName) - 6, 4) = ".tmp" Then
-                Dim key = Mid(fName, 1, Len(fName) - 3)
-                Dim val = Mid(fName, 1, Len(fName) - 7)
+            '分割ファイルの連結
+            Dim htResult As New Hashtable
+            For htResult_i As Integer = 0 To dac.GetLength(0) - 1
+                fName = ComboBoxDrive3.SelectedItem & dac(htResult_i, 0).Replace("/", "\") & dac(htResult_i, 1)
+                If Not isInsideFolder(ComboBoxDrive3.SelectedItem, fName) Then Continue For
+                ' Split parts end in ".tmp" plus three digits. For "E:\sys\map.dat.tmp000", the four
+                ' characters starting six from the end are ".tmp", key becomes "E:\sys\map.dat.tmp"
+                ' and val becomes "E:\sys\map.dat".
+                If Mid(fName, Len(fName) - 6, 4) = ".tmp" Then
+                    Dim key = Mid(fName, 1, Len(fName) - 3)
+                    Dim val = Mid(fName, 1, Len(fName) - 7)
 
-                '処理済のものはスキップ
-                If htResult(val) = True Then Continue For
-                htResult(val) = True
+                    '処理済のものはスキップ
+                    If htResult(val) = True Then Continue For
+                    htResult(val) = True
 
-                ' FileMode.Create truncates any existing target before the parts are appended.
-                Dim fout As BinaryWriter = New BinaryWriter(New FileStream(val, FileMode.Create))
-                Try
-                    Dim i As Integer = 0
-                    ' Tries suffixes 000 to 999 in order, appending and then deleting each part
-                    ' that exists; a missing number is passed over, not treated as the end.
-                    Do
-                        Dim partFileName As String
-                        partFileName = key & i.ToString("000")
-                        If File.Exists(partFileName) Then
-                            fout.Write(File.ReadAllBytes(partFileName))
-                            File.Delete(partFileName)
-                        End If
-                        i += 1
+                    ' FileMode.Create truncates any existing target before the parts are appended.
+                    Dim fout As BinaryWriter = New BinaryWriter(New FileStream(val, FileMode.Create))
+                    Try
+                        Dim i As Integer = 0
+                        ' Tries suffixes 000 to 999 in order, appending and then deleting each part
+                        ' that exists; a missing number is passed over, not treated as the end.
+                        Do
+                            Dim partFileName As String
+                            partFileName = key & i.ToString("000")
+                            If File.Exists(partFileName) Then
+                                fout.Write(File.ReadAllBytes(partFileName))
+                                File.Delete(partFileName)
+                            End If
+                            i += 1
 
-                    Loop While i <= 999
+                        Loop While i <= 999
 
 
-                Finally
-                    If Not (fout Is Nothing) Then fout.Dispose()
-                End Try
-            End If
-        Next
+                    Finally
+                        If Not (fout Is Nothing) Then fout.Dispose()
+                    End Try
+                End If
+            Next
 
-        ' 読込中オーバーレイ
-        Me.Controls.Remove(p)
+            ' 読込中オーバーレイ
+            Me.Controls.Remove(p)
 
-        showMessage("ファイルのダウンロードが完了しました。")
+            showMessage("ファイルのダウンロードが完了しました。")
+        Catch ex As Exception
+            ' A failed list, file download or write ends here, and split parts already saved are
+            ' left unjoined.
+            Me.Controls.Remove(p)
+
+            showMessage("ファイルのダウンロードに失敗しました。" + vbNewLine +
+                        "アプリケーションの実行に必要な権限が不足しています。" + vbNewLine +
+                        "アプリを管理者として実行してから、再度お試しください。")
+        End Try
 
 
     End Sub
@@ -430,12 +442,12 @@ Public Class FormMain
                         System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(entryDestinationPath))
                     End If
 
-                    ' Any extraction error, not only one for a directory entry, is swallowed, and
-                    ' the loop goes on to the next entry.
+                    ' Only a directory entry's error (it has no file name) is swallowed; any other
+                    ' extraction error ends in the failure message below.
                     Try
                         'ファイルの解凍（コピーするだけ）
                         item.ExtractToFile(entryDestinationPath, True)
-                    Catch ex As Exception
+                    Catch ex As Exception When item.Name = ""
                         'ディレクトリの場合はコピーしない
                     End Try
                 Next

@@ -126,6 +126,10 @@ Public Class JobTests
         Assert.Equal(parts.SelectMany(Function(f) File.ReadAllBytes(f)), File.ReadAllBytes(Card & "sys/map/map.dat"))
         Assert.Equal({Card & "sys/map/map.dat"}, Directory.GetFiles(Card & "sys/map"))
         Assert.Equal(File.ReadAllBytes(Www & "data/sys/TN-G300/sys/system.bin"), File.ReadAllBytes(Card & "sys/system.bin"))
+        File.Delete(Card & "sys/system.bin")
+        Directory.CreateDirectory(Card & "sys/system.bin")
+        Assert.StartsWith("ファイルのダウンロードに失敗しました。", Download(2, "TN-G300").Last)
+        Assert.Equal({form.PictureBox1}, form.Controls.OfType(Of PictureBox))
     End Sub
 
     <Fact>
