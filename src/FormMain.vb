@@ -315,14 +315,14 @@ Public Class FormMain
             ' Each row holds a relative directory with forward slashes in column 0 and a file name in
             ' column 1. For example, with drive "E:\", row ("sys/", "a.bin") is fetched from url &
             ' "/sys/a.bin" and saved to E:\sys\a.bin.
-            Dim dac(,) As String = appCommon.getCsv(url)
+            Dim fileList(,) As String = appCommon.getCsv(url)
             Dim client As New System.Net.WebClient
-            Dim URLS As String
+            Dim fileUrl As String
             Dim fName As String = ComboBoxDrive3.SelectedItem & "\"
 
-            For i As Integer = 0 To dac.GetLength(0) - 1
-                URLS = url & "/" & dac(i, 0) & dac(i, 1)
-                fName = ComboBoxDrive3.SelectedItem & dac(i, 0).Replace("/", "\") & dac(i, 1)
+            For i As Integer = 0 To fileList.GetLength(0) - 1
+                fileUrl = url & "/" & fileList(i, 0) & fileList(i, 1)
+                fName = ComboBoxDrive3.SelectedItem & fileList(i, 0).Replace("/", "\") & fileList(i, 1)
                 ' Rows whose path resolves outside the chosen drive root, for example through "..",
                 ' are skipped.
                 If Not isInsideFolder(ComboBoxDrive3.SelectedItem, fName) Then Continue For
@@ -331,13 +331,13 @@ Public Class FormMain
                     Directory.CreateDirectory(dirPath)
                 End If
                 ' A row whose path ends in "\" (an empty file-name column) only creates its directory.
-                If Not (Mid(fName, Len(fName), 1) = "\") Then client.DownloadFile(URLS, fName)
+                If Not (Mid(fName, Len(fName), 1) = "\") Then client.DownloadFile(fileUrl, fName)
             Next
 
             '分割ファイルの連結
             Dim htResult As New Hashtable
-            For htResult_i As Integer = 0 To dac.GetLength(0) - 1
-                fName = ComboBoxDrive3.SelectedItem & dac(htResult_i, 0).Replace("/", "\") & dac(htResult_i, 1)
+            For htResult_i As Integer = 0 To fileList.GetLength(0) - 1
+                fName = ComboBoxDrive3.SelectedItem & fileList(htResult_i, 0).Replace("/", "\") & fileList(htResult_i, 1)
                 If Not isInsideFolder(ComboBoxDrive3.SelectedItem, fName) Then Continue For
                 ' Split parts end in ".tmp" plus three digits. For "E:\sys\map.dat.tmp000", the four
                 ' characters starting six from the end are ".tmp", key becomes "E:\sys\map.dat.tmp"
@@ -421,7 +421,6 @@ Public Class FormMain
         ' The archive is saved at the root of the chosen drive and deleted after extraction; drive
         ' names from makeDrive end in the directory separator.
         Dim fName As String = dir & "download_data.zip"
-        Dim fPath As String = dir
 
         Dim client As New System.Net.WebClient
         Try
@@ -435,8 +434,8 @@ Public Class FormMain
                 For Each item As ZipArchiveEntry In archive.Entries
                     ' Entries that would land outside the drive root after Path.Combine are
                     ' skipped.
-                    Dim entryDestinationPath As String = Path.Combine(fPath, item.FullName)
-                    If Not isInsideFolder(fPath, entryDestinationPath) Then Continue For
+                    Dim entryDestinationPath As String = Path.Combine(dir, item.FullName)
+                    If Not isInsideFolder(dir, entryDestinationPath) Then Continue For
                     ' ディレクトリの作成
                     If Not Directory.Exists(Path.GetDirectoryName(entryDestinationPath)) Then
                         System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(entryDestinationPath))
